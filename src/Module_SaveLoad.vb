@@ -93,7 +93,7 @@ Module Module_SaveLoad
 
 #End Region
 
-#Region " Write file Parameters.txt "
+#Region " Save and Load INI file "
 
   Private Function TabString(Name As String, Optional Value As Double = Double.NaN, Optional fmt As String = "") As String
     ' Values start at a fixed column. For example, "ViewMode" (8 chars) gets 14 spaces after "=",
