@@ -40,7 +40,7 @@ Module Module_SaveLoad
     Next
   End Sub
   Private Sub EnsureFormCompletelyVisible(frm As Form)
-    ' Width and Height are nevere more than whole screen
+    ' Width and Height are never more than whole screen
     With frm
       .Width = Math.Min(.Width, SB.Width)
       .Height = Math.Min(.Height, SB.Height)
@@ -61,7 +61,7 @@ Module Module_SaveLoad
     End With
   End Sub
   Private Sub EnsureFormVisible(frm As Form)
-    ' Width and Height are nevere more than whole screen
+    ' Width and Height are never more than whole screen
     With frm
       .Width = Math.Min(.Width, SB.Width)
       .Height = Math.Min(.Height, SB.Height)
@@ -131,7 +131,7 @@ Module Module_SaveLoad
   End Function
 
   '------------------------------------------------------------------------------------
-  ' Extract ParamName from string and remove from orginal Sting
+  ' Extract ParamName from string and remove from original String
   '------------------------------------------------------------------------------------
   Friend Function ExtractParamName(ByRef s As String) As String
     ' The split is at the first "=", so a value may itself contain "=". Lines without "=", such as
