@@ -257,7 +257,7 @@ Module Module_SaveLoad
           Case "Form1_Height" : Form1.Height = Val_Int(S)
           ' WindowState is applied after the bounds because Save_INI writes it after them, so a
           ' maximized window still gets its saved normal size as its restore size.
-          Case "Form1_WindowState" : Form1.WindowState = CType(CInt(Val(S)), FormWindowState)
+          Case "Form1_WindowState" : Form1.WindowState = CType(Val_Int(S), FormWindowState)
           Case "GroupBox1_Height" : Form1.GroupBox1.Height = Val_Int(S)
           Case "GroupBox2_Height" : Form1.GroupBox2.Height = Val_Int(S)
           Case "GroupBox3_Height" : Form1.GroupBox3.Height = Val_Int(S)
